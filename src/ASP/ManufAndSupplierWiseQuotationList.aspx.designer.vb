@@ -8,6 +8,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class pharmacystore_manufandsupplierwisequotationlist_aspx
     Inherits Global.PharmacyStore_ManufAndSupplierWiseQuotationList
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
