@@ -365,7 +365,7 @@ Public Class pharmacystore_manufandsupplierwisequotationlist_aspx
         Dim toDate As HtmlInputText
         Dim showButton As HtmlInputButton
         Dim quotationId As HtmlInputText
-        Dim reportDiv As HtmlGenericControl
+        Dim repeaterDiv As HtmlGenericControl
         Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
         counterChange = Me.__BuildControlbtnCounterChange()
@@ -392,8 +392,8 @@ Public Class pharmacystore_manufandsupplierwisequotationlist_aspx
         quotationId = Me.__BuildControltxtQutationId()
         __parser.AddParsedSubObject(quotationId)
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(27713, 288, True))
-        reportDiv = Me.__BuildControldivRpt()
-        __parser.AddParsedSubObject(reportDiv)
+        repeaterDiv = Me.__BuildControldivRpt()
+        __parser.AddParsedSubObject(repeaterDiv)
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(28001, 1026, True))
         canceledCount = Me.__BuildControlDivCanceled()
         __parser.AddParsedSubObject(canceledCount)
